@@ -1,0 +1,114 @@
+''' <summary>
+''' What every test of the program starts from: this program's folder, which the program reads
+''' as Application.StartupPath and as its working folder, holding only the data the test makes,
+''' and Form1 opened as the program opens it, through its default instance.
+''' </summary>
+Public MustInherit Class FormTest
+
+    Protected ReadOnly Dir As String = Application.StartupPath
+    Protected Form As Form1
+    ' What the program's handlers let escape; a test fails on any of them.
+    Private Shared ReadOnly Escaped As New List(Of Exception)
+
+    Shared Sub New()
+        AddHandler Application.ThreadException, Sub(s, e) Escaped.Add(e.Exception)
+    End Sub
+
+    <SetUp>
+    Public Sub OpenForm1()
+        Environment.CurrentDirectory = Dir
+        For Each d As String In {"rubase", "enbase", "grbase", "profile", "data", "help"}
+            If Directory.Exists(d) Then Directory.Delete(d, True)
+            Directory.CreateDirectory(d)
+        Next
+        File.Delete("device.bin")
+        Prepare()
+        Form = DefaultInstance("Form1")
+        Form.Show()
+        Application.DoEvents()
+    End Sub
+
+    <TearDown>
+    Public Sub CloseForms()
+        Dim forms As Object = MyForms()
+        For Each name As String In {"Form1", "Form2", "Form3", "Form4"}
+            forms.GetType().GetProperty(name).SetValue(forms, Nothing)
+        Next
+        Dim found As Exception() = Escaped.ToArray()
+        Escaped.Clear()
+        Assert.That(found, [Is].Empty)
+    End Sub
+
+    ''' <summary>The data the form opens on: by default a small base of the test's own.</summary>
+    Protected Overridable Sub Prepare()
+        File.WriteAllBytes("language.ini", {1})
+        For Each b As String In {"ru", "en", "gr"}
+            Dim d As String = b & "base/"
+            Lines(d & "NI.txt", b & " heart", b & " stomach")
+            Lines(d & "NI1.txt", b & " alpha", b & " beta")
+            Lines(d & "FNI1.txt", "1;2;3", "10.5")
+            Lines(d & "NI2.txt", b & " gamma")
+            Lines(d & "FNI2.txt", "100;200")
+            For Each p As String In {"I", "GH", "EL"}
+                Lines(d & p & ".txt", b & " group " & p)
+                Lines(d & p & "1.txt", b & " program " & p)
+                Lines(d & "F" & p & "1.txt", "5")
+            Next
+            Lines(d & "MP.txt", b & " mine")
+            Unicode(d & "MP1.txt", "mp one", "mp two")
+            Unicode(d & "FMP1.txt", "7;8", "9")
+        Next
+    End Sub
+
+    Protected Shared Sub Lines(ByVal path As String, ByVal ParamArray text As String())
+        File.WriteAllLines(path, text)
+    End Sub
+
+    Protected Shared Sub Unicode(ByVal path As String, ByVal ParamArray text As String())
+        File.WriteAllLines(path, text, System.Text.Encoding.Unicode)
+    End Sub
+
+    Private Shared Function MyForms() As Object
+        Return GetType(Form1).Assembly.GetType("Norvatro.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+    End Function
+
+    ''' <summary>The default instance (My.Forms) that the program's own code reaches by the form's name.</summary>
+    Protected Shared Function DefaultInstance(ByVal name As String) As Form
+        Dim forms As Object = MyForms()
+        Return forms.GetType().GetProperty(name).GetValue(forms)
+    End Function
+
+    ''' <summary>A control of a form, by the name of its field.</summary>
+    Protected Shared Function Ctl(ByVal owner As Form, ByVal name As String) As Object
+        Return owner.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(owner)
+    End Function
+
+    Protected Function Ctl(ByVal name As String) As Object
+        Return Ctl(Form, name)
+    End Function
+
+    ''' <summary>Raises a control's event as a user's action does, through its On... method.</summary>
+    Protected Shared Sub Raise(ByVal target As Object, ByVal eventName As String, Optional ByVal e As EventArgs = Nothing)
+        If e Is Nothing Then e = New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)
+        target.GetType().GetMethod("On" & eventName, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, {e})
+    End Sub
+
+    ''' <summary>A press of a picture button: the code acts on MouseDown and MouseUp.</summary>
+    Protected Sub Press(ByVal name As String)
+        Raise(Ctl(name), "MouseDown")
+        Raise(Ctl(name), "MouseUp")
+    End Sub
+
+    ''' <summary>Runs act on the next modal window that opens (a dialog or a message box).</summary>
+    Protected Shared Sub OnDialog(ByVal act As Action(Of Form))
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal)
+                               If f Is Nothing Then Exit Sub
+                               t.Dispose()
+                               act(f)
+                           End Sub
+        t.Start()
+    End Sub
+
+End Class
