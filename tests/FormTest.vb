@@ -17,12 +17,18 @@ Public MustInherit Class FormTest
     <SetUp>
     Public Sub OpenForm1()
         Environment.CurrentDirectory = Dir
-        For Each d As String In {"rubase", "enbase", "grbase", "profile", "data", "help"}
+        For Each d As String In {"rubase", "enbase", "grbase", "profile", "data", "help", "outside"}
             If Directory.Exists(d) Then Directory.Delete(d, True)
             Directory.CreateDirectory(d)
         Next
         File.Delete("device.bin")
         Prepare()
+        Reopen()
+    End Sub
+
+    ''' <summary>Opens Form1 anew on the data as it stands, as a new start of the program does.</summary>
+    Protected Sub Reopen()
+        If Form IsNot Nothing Then MyForms().GetType().GetProperty("Form1").SetValue(MyForms(), Nothing)
         Form = DefaultInstance("Form1")
         Form.Show()
         Application.DoEvents()
@@ -34,6 +40,7 @@ Public MustInherit Class FormTest
         For Each name As String In {"Form1", "Form2", "Form3", "Form4"}
             forms.GetType().GetProperty(name).SetValue(forms, Nothing)
         Next
+        Form = Nothing
         Dim found As Exception() = Escaped.ToArray()
         Escaped.Clear()
         Assert.That(found, [Is].Empty)
@@ -100,7 +107,7 @@ Public MustInherit Class FormTest
     End Sub
 
     ''' <summary>Runs act on the next modal window that opens (a dialog or a message box).</summary>
-    Protected Shared Sub OnDialog(ByVal act As Action(Of Form))
+    Protected Shared Function OnDialog(ByVal act As Action(Of Form)) As Timer
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal)
@@ -109,6 +116,40 @@ Public MustInherit Class FormTest
                                act(f)
                            End Sub
         t.Start()
+        Return t
+    End Function
+
+    ''' <summary>Runs act and gives the text of the message box it shows (closing it), or Nothing.</summary>
+    Protected Shared Function MessageOf(ByVal act As Action) As String
+        Dim text As String = Nothing
+        Dim t As Timer = OnDialog(Sub(f)
+                                      text = Hidden(f, "msgbox_text")
+                                      f.Close()
+                                  End Sub)
+        act()
+        t.Dispose()
+        Return text
+    End Function
+
+    ''' <summary>Answers the file dialog that act opens with path, as a user types it and confirms.</summary>
+    Protected Sub PickFile(ByVal dialog As String, ByVal path As String, ByVal act As Action)
+        Dim d As FileDialog = Ctl(dialog)
+        Dim t As Timer = OnDialog(Sub(f)
+                                      Hidden(d, "fileNameComboBox", GetType(FileDialog)).Text = path
+                                      Hidden(d, "openSaveButton", GetType(FileDialog)).PerformClick()
+                                  End Sub)
+        act()
+        t.Dispose()
     End Sub
+
+    ''' <summary>A private field of Mono's own Windows Forms classes.</summary>
+    Private Shared Function Hidden(ByVal owner As Object, ByVal name As String, Optional ByVal type As Type = Nothing) As Object
+        Return If(type, owner.GetType()).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(owner)
+    End Function
+
+    ''' <summary>The texts of list items, tree nodes or rows (a row's cells joined by "|").</summary>
+    Protected Shared Function Texts(ByVal items As IEnumerable) As String()
+        Return items.Cast(Of Object).Select(Function(i) If(TypeOf i Is ListViewItem, String.Join("|", CType(i, ListViewItem).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text)), If(TypeOf i Is TreeNode, CType(i, TreeNode).Text, i.ToString()))).ToArray()
+    End Function
 
 End Class
