@@ -197,12 +197,11 @@ Partial Public Class Form1
 
             Dim reader1 As StreamReader
             Dim reader2 As StreamReader
-            ' Windows file names ignore case, so these are the same MP1 and FMP1 files opened
-            ' elsewhere in this form.
-            reader1 = New StreamReader("rubase/mp1.txt")
+            ' These are the MP1 and FMP1 files opened elsewhere in this form.
+            reader1 = New StreamReader("rubase/MP1.txt")
 
             Dim Sdek As New StreamWriter("data/export.baze", False, Encoding.Unicode)
-            reader2 = New StreamReader("rubase/fmp1.txt")
+            reader2 = New StreamReader("rubase/FMP1.txt")
 
             Do
                 Sdek.WriteLine(reader1.ReadLine)

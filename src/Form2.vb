@@ -20,8 +20,10 @@ Public Class Form2
         Label4.Text = ListBox1.Items.Count
     End Sub
 
-    Private Sub ListView1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseDoubleClick
-        ' A row opens its frequency for change; the space below the rows opens an empty one to add.
+    Private Sub ListView1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseDown
+        ' A double click on a row opens its frequency for change, below the rows an empty one to
+        ' add. MouseDoubleClick is not raised below the rows, so the second press is taken.
+        If e.Clicks <> 2 Then Exit Sub
         Dim item As ListViewItem = ListView1.GetItemAt(e.X, e.Y)
         If item Is Nothing Then
             Form3.index = -1

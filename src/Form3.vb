@@ -6,6 +6,10 @@ Public Class Form3
     ' The row of Form2's list that the frequency replaces; -1 adds it.
     Public index As Integer
 
+    Private Sub Form3_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        If Visible Then TextBox1.Select()
+    End Sub
+
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If index < 0 Then
             Form2.ListBox1.Items.Add(TextBox1.Text)

@@ -106,11 +106,11 @@ Public MustInherit Class FormTest
         Raise(Ctl(name), "MouseUp")
     End Sub
 
-    ''' <summary>Runs act on the next modal window that opens (a dialog or a message box).</summary>
-    Protected Shared Function OnDialog(ByVal act As Action(Of Form)) As Timer
+    ''' <summary>Runs act on the next modal window that opens, of the kind named, or any.</summary>
+    Protected Shared Function OnDialog(ByVal act As Action(Of Form), Optional ByVal kind As String = Nothing) As Timer
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
-                               Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal)
+                               Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso (kind Is Nothing OrElse x.GetType().Name = kind))
                                If f Is Nothing Then Exit Sub
                                t.Dispose()
                                act(f)
@@ -125,7 +125,7 @@ Public MustInherit Class FormTest
         Dim t As Timer = OnDialog(Sub(f)
                                       text = Hidden(f, "msgbox_text")
                                       f.Close()
-                                  End Sub)
+                                  End Sub, "MessageBoxForm")
         act()
         t.Dispose()
         Return text
@@ -137,7 +137,7 @@ Public MustInherit Class FormTest
         Dim t As Timer = OnDialog(Sub(f)
                                       Hidden(d, "fileNameComboBox", GetType(FileDialog)).Text = path
                                       Hidden(d, "openSaveButton", GetType(FileDialog)).PerformClick()
-                                  End Sub)
+                                  End Sub, "DialogForm")
         act()
         t.Dispose()
     End Sub
