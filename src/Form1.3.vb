@@ -416,8 +416,8 @@ Nast:           nom = nom + 1
         Dim kom2 As Byte
         Dim kom3 As Byte
         Dim kol_kom As Byte
-        ' Set 1 header: the first byte drives the block skip, the second becomes the last line of
-        ' data/k1, and the third is the number of records written to data/k1.
+        ' Set 1 header: the first byte both drives the block skip and gives the number of records
+        ' written to data/k1. The third byte, the duration, becomes the last line of data/k1.
         kol_kom = data(count)
         count = count + 1
         kom2 = data(count)
@@ -439,7 +439,7 @@ Nast:           nom = nom + 1
         Dim kom21 As Byte
         Dim kom22 As Byte
         ' Set 2 header: the first byte both drives the block skip and gives the number of records
-        ' written to data/k2. The second byte becomes the last line of data/k2.
+        ' written to data/k2. The third byte, the duration, becomes the last line of data/k2.
         kom21 = data(count)
         count = count + 1
         kom3 = data(count)
@@ -489,7 +489,7 @@ Nast:           nom = nom + 1
         Source = Nothing
         ' Each record is three bytes written as decimal text; bytes 5, 120, 3 give the line
         ' "5,120,3".
-        For I As Integer = 0 To kom1 - 1
+        For I As Integer = 0 To kol_kom - 1
             Source = ""
             Source = Source + data(count).ToString
             count = count + 1
@@ -504,7 +504,7 @@ Nast:           nom = nom + 1
         Next
         ' The slot buttons turn this comma-free line into ComboBox2.SelectedIndex (value minus 1),
         ' so it must be at least 1.
-        Nast = kom2.ToString
+        Nast = kom1.ToString
         SW.WriteLine(Nast) 'Собственно записываем ее
         SW.Close()
         File = "data/k2"
@@ -522,7 +522,7 @@ Nast:           nom = nom + 1
             Nast = Source 'Передаем строку в поток
             SW.WriteLine(Nast) 'Собственно записываем ее
         Next
-        Nast = kom3.ToString
+        Nast = kom22.ToString
         SW.WriteLine(Nast) 'Собственно записываем ее
         SW.Close()
         File = "data/k3"

@@ -42,6 +42,7 @@ Namespace Global.HidLibrary
         End Sub
 
         Public Sub Write(ByVal data As Byte())
+            If Not IO.File.Exists(Memory) Then Throw New IO.IOException("The device is not connected.")
             reply = New Byte(64) {}
             If received IsNot Nothing Then
                 received.AddRange(data.Skip(1).Take(64))
