@@ -9,12 +9,6 @@ Public Class EditorTest
         Application.DoEvents()
     End Sub
 
-    Private ReadOnly Property Tree As TreeView
-        Get
-            Return Ctl("TreeView1")
-        End Get
-    End Property
-
     Private ReadOnly Property Rows As ListView
         Get
             Return Ctl("ListView1")

@@ -94,6 +94,12 @@ Public MustInherit Class FormTest
         Return Ctl(Form, name)
     End Function
 
+    Protected ReadOnly Property Tree As TreeView
+        Get
+            Return Ctl("TreeView1")
+        End Get
+    End Property
+
     ''' <summary>Raises a control's event as a user's action does, through its On... method.</summary>
     Protected Shared Sub Raise(ByVal target As Object, ByVal eventName As String, Optional ByVal e As EventArgs = Nothing)
         If e Is Nothing Then e = New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)

@@ -8,12 +8,6 @@ Public Class MyProgramsTest
         Ctl("ComboBox1").SelectedIndex = 4
     End Sub
 
-    Private ReadOnly Property Tree As TreeView
-        Get
-            Return Ctl("TreeView1")
-        End Get
-    End Property
-
     Private Sub AssertMyPrograms(ByVal names As String(), ByVal freqs As String())
         For Each b As String In {"rubase/", "enbase/", "grbase/"}
             Assert.That(File.ReadAllBytes(b & "MP1.txt").Take(2), [Is].EqualTo({&HFF, &HFE}))

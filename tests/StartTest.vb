@@ -13,12 +13,10 @@ Public Class StartTest
         Assert.That(Form.Visible)
         Assert.That(Ctl("Label9").Text, [Is].EqualTo("Creation of a complex"))
         Assert.That(Ctl("ComboBox1").Text, [Is].EqualTo("Non-infectious"))
-        Dim tree As TreeView = Ctl("TreeView1")
-        Assert.That(tree.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text), [Is].EqualTo({"Cardiovascular system", "Digestive system"}))
-        Assert.That(tree.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text), [Is].EqualTo({"Hypertension", "Arrhythmia"}))
+        Assert.That(Texts(Tree.Nodes), [Is].EqualTo({"Cardiovascular system", "Digestive system"}))
+        Assert.That(Texts(Tree.Nodes(0).Nodes), [Is].EqualTo({"Hypertension", "Arrhythmia"}))
         For Each list As String In {"ListView3", "ListView4"}
-            Dim names = CType(Ctl(list), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Text)
-            Assert.That(names, [Is].EquivalentTo({"Morning", "Evening"}))
+            Assert.That(Texts(Ctl(list).Items), [Is].EquivalentTo({"Morning", "Evening"}))
         Next
     End Sub
 
