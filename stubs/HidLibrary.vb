@@ -31,7 +31,8 @@ Namespace Global.HidLibrary
         Private reply(64) As Byte
         Private received As List(Of Byte) ' Nothing unless a &H33 transfer is under way
         Private expected As Integer
-        Private sent As Integer = -1 ' -1 until a &H34 has been answered with the length
+        Private stored As Byte() ' the memory being sent; Nothing until a &H34 is answered with its length
+        Private sent As Integer
 
         Public Sub OpenDevice()
             IsOpen = True
@@ -54,15 +55,15 @@ Namespace Global.HidLibrary
                 expected = data(2) * 256 + data(3)
                 received = New List(Of Byte)
             ElseIf data(1) = &H34 Then
-                Dim bytes As Byte() = IO.File.ReadAllBytes(Memory)
-                If sent < 0 Then
-                    reply(2) = CByte(bytes.Length \ 256)
-                    reply(3) = CByte(bytes.Length Mod 256)
+                If stored Is Nothing Then
+                    stored = IO.File.ReadAllBytes(Memory)
+                    reply(2) = CByte(stored.Length \ 256)
+                    reply(3) = CByte(stored.Length Mod 256)
                     sent = 0
                 Else
-                    Array.Copy(bytes, sent, reply, 1, Math.Min(64, bytes.Length - sent))
+                    Array.Copy(stored, sent, reply, 1, Math.Min(64, stored.Length - sent))
                     sent += 64
-                    If sent >= bytes.Length Then sent = -1
+                    If sent >= stored.Length Then stored = Nothing
                 End If
             End If
         End Sub
