@@ -20,9 +20,11 @@ Public Class Form2
         Label4.Text = ListBox1.Items.Count
     End Sub
 
-    Private Sub ListView1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseDown
+    Private Sub ListView1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseUp
         ' A double click on a row opens its frequency for change, below the rows an empty one to
-        ' add. MouseDoubleClick is not raised below the rows, so the second press is taken.
+        ' add. MouseDoubleClick is not raised below the rows, so the release of the second press
+        ' is taken: a dialog shown while that press is down keeps Mono's click count at 2. The list
+        ' takes back the focus after the dialog, for the Delete key.
         If e.Clicks <> 2 Then Exit Sub
         Dim item As ListViewItem = ListView1.GetItemAt(e.X, e.Y)
         If item Is Nothing Then
@@ -33,6 +35,7 @@ Public Class Form2
             Form3.TextBox1.Text = ListBox1.Items(item.Index).ToString
         End If
         Form3.ShowDialog()
+        ListView1.Focus()
     End Sub
 
     Private Sub ListView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListView1.KeyDown

@@ -25,7 +25,7 @@ Public Class MyProgramsTest
                                       Ctl(f, "TextBox1").Text = value
                                       Ctl(f, "Button1").PerformClick()
                                   End Sub, "Form3")
-        Raise(Ctl(DefaultInstance("Form2"), "ListView1"), "MouseDown", New MouseEventArgs(MouseButtons.Left, 2, 5, y, 0))
+        Raise(Ctl(DefaultInstance("Form2"), "ListView1"), "MouseUp", New MouseEventArgs(MouseButtons.Left, 2, 5, y, 0))
         t.Dispose()
         Return shown
     End Function
@@ -62,6 +62,7 @@ Public Class MyProgramsTest
                                      Assert.That(Frequency(RowY(0), "10"), [Is].EqualTo("9"))
                                      Frequency(250, "12")
                                      Frequency(250, "14")
+                                     Assert.That(Ctl(f, "ListView1").Focused, [Is].True)
                                      CType(Ctl(f, "ListView1"), ListView).Items(1).Selected = True
                                      Raise(Ctl(f, "ListView1"), "KeyDown", New KeyEventArgs(Keys.Delete))
                                      Ctl(f, "Button1").PerformClick()
