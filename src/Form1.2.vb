@@ -105,8 +105,8 @@ Partial Public Class Form1
            "profile\", SearchOption.AllDirectories)
             stringa1 = DirectoryToSearch
             stringa2 = FileIO.FileSystem.GetName(stringa1)
-            ' The shown name is cut at the first dot, so "a.b.pbt" is listed as "a".
-            num1 = InStr(1, stringa2, ".", CompareMethod.Text)
+            ' The shown name is cut at the last dot, so "a.b.pbt" is listed as "a.b".
+            num1 = InStrRev(stringa2, ".", -1, CompareMethod.Text)
             stringa = Mid(stringa2, 1, num1 - 1)
             ListView3.Items.Add(stringa)
             ListView4.Items.Add(stringa)
@@ -232,7 +232,8 @@ Partial Public Class Form1
             PictureBox6.Image = My.Resources.Resources.export
 
         Catch ex As Exception
-
+            PictureBox6.Image = My.Resources.Resources.export
+            DisplayException(Me.Name, ex)
         End Try
     End Sub
 #End Region
@@ -498,7 +499,7 @@ Partial Public Class Form1
             reader.Close()
             read_list()
         Catch ex As Exception
-
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
     End Sub
@@ -561,7 +562,7 @@ Partial Public Class Form1
                "profile\", SearchOption.AllDirectories)
                 string1 = DirectoryToSearch
                 str = FileIO.FileSystem.GetName(string1)
-                n = InStr(1, str, ".", CompareMethod.Text)
+                n = InStrRev(str, ".", -1, CompareMethod.Text)
                 Dim tab1 As String
                 tab1 = Mid$(str, 1, n - 1)
                 ListView3.Items.Add(tab1)
@@ -605,7 +606,7 @@ Partial Public Class Form1
                "profile\", SearchOption.AllDirectories)
                 string1 = DirectoryToSearch
                 str = FileIO.FileSystem.GetName(string1)
-                n = InStr(1, str, ".", CompareMethod.Text)
+                n = InStrRev(str, ".", -1, CompareMethod.Text)
                 Dim tab1 As String
                 tab1 = Mid$(str, 1, n - 1)
                 ListView3.Items.Add(tab1)
@@ -645,7 +646,7 @@ Partial Public Class Form1
            "profile\", SearchOption.AllDirectories)
                 string1 = DirectoryToSearch
                 str = FileIO.FileSystem.GetName(string1)
-                n = InStr(1, str, ".", CompareMethod.Text)
+                n = InStrRev(str, ".", -1, CompareMethod.Text)
                 Dim tab1 As String
                 tab1 = Mid$(str, 1, n - 1)
                 ListView3.Items.Add(tab1)

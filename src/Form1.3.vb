@@ -148,9 +148,9 @@ Partial Public Class Form1
                         My.Computer.FileSystem.DeleteFile("data/reading_file")
                     Catch ex As Exception
                     End Try
-                    ' BytCount must be at least 1, because 0 gives Maximum -1 and ProgressBar
-                    ' rejects that by throwing.
-                    ProgressBar1.Maximum = Math.Ceiling(BytCount / 64) - 1
+                    ' A device with nothing stored reports 0, which reads no packet; the bar is kept
+                    ' at a Maximum of 0, since ProgressBar rejects -1 by throwing.
+                    ProgressBar1.Maximum = Math.Max(0, Math.Ceiling(BytCount / 64) - 1)
                     ProgressBar1.Visible = True
                     For p As Double = 0 To Math.Ceiling(BytCount / 64) - 1 Step 1
                         ' The same &H34 request is resent for every packet. Bytes 1 to 64 of each
@@ -319,10 +319,10 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub ListView4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView4.SelectedIndexChanged
         'Инициируем выбор программы из базы для просмотра и редактирования
+        Dim f As StreamReader ' Описываем переменную для открытия файла с программной конфигурацией
         Try
             Dim ind As Integer 'Номер выбранной записи в списке
             Dim s_name As String  ' Строка название программы
-            Dim f As StreamReader ' Описываем переменную для открытия файла с программной конфигурацией
             Dim str As String 'Строка, в которую будем читать первую строку программы из файла
             Dim str_po As Integer
             Dim obrab1 As Integer
@@ -391,6 +391,7 @@ Nast:           nom = nom + 1
             TimeComplex.Text = RecordLand
 
         Catch ex As Exception
+            If f IsNot Nothing Then f.Close()
         End Try
     End Sub
     ''' <summary>
@@ -548,6 +549,7 @@ Nast:           nom = nom + 1
     ''' Same parsing and totals as ListView4_SelectedIndexChanged, but read from data/k1.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim f As StreamReader ' Описываем переменную для открытия файла с программной конфигурацией
         Try
             ' Deselecting raises ListView4_SelectedIndexChanged, which leaves through its Catch
             ' when nothing is selected, so it does not overwrite what this handler shows.
@@ -559,7 +561,6 @@ Nast:           nom = nom + 1
             TextBox1.Text = Button1.Text
             Label19.Text = Button1.Text
 
-            Dim f As StreamReader ' Описываем переменную для открытия файла с программной конфигурацией
             f = New StreamReader("data/k1")
 
             Dim str As String 'Строка, в которую будем читать первую строку программы из файла
@@ -608,12 +609,14 @@ Nast:           nom = nom + 1
             TimeComplex.Text = RecordLand
 
         Catch ex As Exception
+            If f IsNot Nothing Then f.Close()
         End Try
     End Sub
     ''' <summary>
     ''' As Button1_Click, for data/k2.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Dim f As StreamReader ' Описываем переменную для открытия файла с программной конфигурацией
         Try
             For I As Integer = 0 To ListView4.Items.Count - 1
                 If ListView4.Items(I).Selected = True Then
@@ -622,7 +625,6 @@ Nast:           nom = nom + 1
             Next
             TextBox1.Text = Button3.Text
             Label19.Text = Button3.Text
-            Dim f As StreamReader ' Описываем переменную для открытия файла с программной конфигурацией
             f = New StreamReader("data/k2")
 
             Dim str As String 'Строка, в которую будем читать первую строку программы из файла
@@ -672,12 +674,14 @@ Nast:           nom = nom + 1
 
 
         Catch ex As Exception
+            If f IsNot Nothing Then f.Close()
         End Try
     End Sub
     ''' <summary>
     ''' As Button1_Click, for data/k3.
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Dim f As StreamReader ' Описываем переменную для открытия файла с программной конфигурацией
         Try
             For I As Integer = 0 To ListView4.Items.Count - 1
                 If ListView4.Items(I).Selected = True Then
@@ -686,7 +690,6 @@ Nast:           nom = nom + 1
             Next
             TextBox1.Text = Button4.Text
             Label19.Text = Button4.Text
-            Dim f As StreamReader ' Описываем переменную для открытия файла с программной конфигурацией
             f = New StreamReader("data/k3")
 
             Dim str As String 'Строка, в которую будем читать первую строку программы из файла
@@ -735,6 +738,7 @@ Nast:           nom = nom + 1
             TimeComplex.Text = RecordLand
 
         Catch ex As Exception
+            If f IsNot Nothing Then f.Close()
         End Try
     End Sub
 

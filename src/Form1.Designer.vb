@@ -439,6 +439,10 @@ Partial Class Form1
         Me.ContextMenuStrip2.Name = "ContextMenuStrip2"
         Me.CopyToolStripMenuItem1.Name = "CopyToolStripMenuItem1"
         Me.CopyToolStripMenuItem1.Text = "Copy"
+        ' The program's data paths are relative to the working folder, which the file dialogs
+        ' must leave where it was.
+        Me.OpenFileDialog1.RestoreDirectory = True
+        Me.SaveFileDialog1.RestoreDirectory = True
         '
         'Form1
         '

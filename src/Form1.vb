@@ -213,8 +213,8 @@ Partial Public Class Form1
         For Each tfile In str
             r = tfile
             r = FileIO.FileSystem.GetName(r)
-            lo = InStr(1, r, ".", CompareMethod.Text)
-            ' The name is cut at the first dot, so "a.b.txt" is listed as "a". A name with no dot
+            lo = InStrRev(r, ".", -1, CompareMethod.Text)
+            ' The name is cut at the last dot, so "a.b.txt" is listed as "a.b". A name with no dot
             ' gives Mid a length of -1 and throws.
             r = Mid(r, 1, lo - 1)
             'надо убрать расширение и пихнуть

@@ -61,6 +61,9 @@ Public Class DeviceTest
             Assert.That(Ctl(slot).Enabled, [Is].False)
         Next
         Assert.That(Ctl("Button2").Enabled, [Is].False)
+        Plug({})
+        Assert.That(Ctl("Button1").Text, [Is].EqualTo("Complex-1"))
+        Assert.That(Ctl("Button2").Enabled)
     End Sub
 
     <Test>
