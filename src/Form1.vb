@@ -56,7 +56,7 @@ Partial Public Class Form1
     Sub read_list()
         Dim n, i, m, u As Integer
         Dim fileString As String
-        Dim index As UInteger
+        Dim total As UInteger
         Dim d, s As Object
         Dim t As String
 
@@ -122,7 +122,7 @@ Partial Public Class Form1
         For u = 0 To m - 1
             ' Sums the durations in minutes. The text in SubItems(4) is converted to a number
             ' implicitly.
-            index = index + ListView2.Items.Item(u).SubItems(4).Text
+            total = total + ListView2.Items.Item(u).SubItems(4).Text
         Next
 
         ' With no rows, (m-1)*3 would be negative and would be added to the unsigned total, so the
@@ -130,25 +130,25 @@ Partial Public Class Form1
         If m > 0 Then
             ' Adds 3 minutes for each gap between consecutive programs, so m programs have m-1
             ' gaps. For example, three 10-minute programs give 30 + 6 = 36, shown as "00:36:00".
-            index = index + ((m - 1) * 3)
+            total = total + ((m - 1) * 3)
         End If
 
 
-        Label17.Text = Int(index / 60).ToString("00") + ":" + (index - (Int(index / 60) * 60)).ToString("00") + ":00"
+        Label17.Text = Int(total / 60).ToString("00") + ":" + (total - (Int(total / 60) * 60)).ToString("00") + ":00"
 
 
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim WorkWithFile((0)) As Byte
+        Dim bytes As Byte()
         Dim readfile As String
         Dim fileString As String
         Dim i As Integer
         ' The first byte of language.ini is the language index: 0 Russian, 1 English, 2 Greek. An
-        ' empty file makes WorkWithFile(0) throw.
-        WorkWithFile = My.Computer.FileSystem.ReadAllBytes(Application.StartupPath + "\language.ini")
-        language = Convert.ToInt32(WorkWithFile(0))
+        ' empty file makes bytes(0) throw.
+        bytes = My.Computer.FileSystem.ReadAllBytes(Application.StartupPath + "\language.ini")
+        language = bytes(0)
         ComboBox3.SelectedIndex = language
         ComboBox1.SelectedIndex = 0
         ' Index 2 of ComboBox2 is the default duration that read_list stores for each program.
@@ -328,7 +328,7 @@ Partial Public Class Form1
 
     Private Sub TreeView1_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
         Dim a As Integer
-        Dim dliteral, tlitaral As String
+        Dim freq, freqFile As String
         Dim fileString As String
 
         Try
@@ -352,10 +352,10 @@ Partial Public Class Form1
             End Select
             ' Top-level category nodes have no Parent, so selecting one throws here and jumps to
             ' the outer Catch. Only program nodes under a category get past this line.
-            tlitaral = "F" + fileString & (TreeView1.SelectedNode.Parent.Index + 1) & ".txt"
+            freqFile = "F" + fileString & (TreeView1.SelectedNode.Parent.Index + 1) & ".txt"
 
 
-            Dim dfile As New System.IO.StreamReader(baza + tlitaral)
+            Dim dfile As New System.IO.StreamReader(baza + freqFile)
             ListBox1.Items.Clear()
             Try
                 Do
@@ -380,7 +380,7 @@ Partial Public Class Form1
             ListBox2.Items.Add(TreeView1.SelectedNode.Text)
             ' The node's Index is the line number within the category's frequency file, so both
             ' files must keep programs in the same order.
-            dliteral = ListBox1.Items.Item(TreeView1.SelectedNode.Index).ToString
+            freq = ListBox1.Items.Item(TreeView1.SelectedNode.Index).ToString
 
 
             Select Case language
@@ -391,7 +391,7 @@ Partial Public Class Form1
                 Case 2
                     ListBox2.Items.Add("Αριθμός συχνοτήτων:")
             End Select
-            ListBox2.Items.Add(UBound(Split(dliteral, ";")) + 1)
+            ListBox2.Items.Add(UBound(Split(freq, ";")) + 1)
             Select Case language
                 Case 0
                     ListBox2.Items.Add("Частоты:")
