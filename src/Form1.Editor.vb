@@ -54,7 +54,7 @@ Partial Public Class Form1
     Private Sub PictureBox2_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox2.MouseUp
         Me.PictureBox2.Image = My.Resources.Resources.save_complex
 
-        Dim num, num1 As Integer
+        Dim i, n As Integer
         Dim stringa1, stringa2, stringa As String
 
 
@@ -82,39 +82,39 @@ Partial Public Class Form1
             ' The set name becomes the file name and the writer does not append, so saving under
             ' an existing name replaces that set.
             stringa = "profile/" + TextBox1.Text + ".pbt"
-            Dim Sdek As New StreamWriter(stringa.ToCharArray, False, Encoding.Unicode)
+            Dim writer As New StreamWriter(stringa, False, Encoding.Unicode)
             Dim scet, max As Integer
             max = ListView2.Items.Count - 1
             For scet = 0 To max
                 ' Each row is stored as section index, group index and program index, the three
                 ' fields the ListView3 loader splits on commas.
                 stringa1 = ListView2.Items.Item(scet).SubItems.Item(0).Text & "," & ListView2.Items.Item(scet).SubItems.Item(1).Text & "," & ListView2.Items.Item(scet).SubItems.Item(2).Text
-                Sdek.WriteLine(stringa1)          ' добавляем строкy в файл
+                writer.WriteLine(stringa1)          ' добавляем строкy в файл
             Next
             ' The ComboBox2 item is written last, and the loader tells it apart from the rows only
             ' because it has no comma.
-            Sdek.WriteLine(ComboBox2.SelectedItem.ToString)
-            Sdek.Close()
+            writer.WriteLine(ComboBox2.SelectedItem.ToString)
+            writer.Close()
         End If
         ' The set lists are rebuilt even when the checks above refused to save.
         ListView3.Items.Clear()
         ListView4.Items.Clear()
-        num = 0
+        i = 0
 
         For Each DirectoryToSearch As String In System.IO.Directory.GetFiles(Application.StartupPath, _
            "profile\", SearchOption.AllDirectories)
             stringa1 = DirectoryToSearch
             stringa2 = FileIO.FileSystem.GetName(stringa1)
             ' The shown name is cut at the last dot, so "a.b.pbt" is listed as "a.b".
-            num1 = InStrRev(stringa2, ".", -1, CompareMethod.Text)
-            stringa = Mid(stringa2, 1, num1 - 1)
+            n = InStrRev(stringa2, ".", -1, CompareMethod.Text)
+            stringa = Mid(stringa2, 1, n - 1)
             ListView3.Items.Add(stringa)
             ListView4.Items.Add(stringa)
-            ' num counts the items added so far, so it points at the item just added to both
+            ' i counts the items added so far, so it points at the item just added to both
             ' lists.
-            ListView3.Items(num).ImageIndex = 0
-            ListView4.Items(num).ImageIndex = 0
-            num = num + 1
+            ListView3.Items(i).ImageIndex = 0
+            ListView4.Items(i).ImageIndex = 0
+            i = i + 1
         Next
     End Sub
 
@@ -200,24 +200,24 @@ Partial Public Class Form1
             ' These are the MP1 and FMP1 files opened elsewhere in this form.
             reader1 = New StreamReader("rubase/MP1.txt")
 
-            Dim Sdek As New StreamWriter("data/export.baze", False, Encoding.Unicode)
+            Dim writer As New StreamWriter("data/export.baze", False, Encoding.Unicode)
             reader2 = New StreamReader("rubase/FMP1.txt")
 
             Do
-                Sdek.WriteLine(reader1.ReadLine)
+                writer.WriteLine(reader1.ReadLine)
             Loop Until reader1.EndOfStream = True
             reader1.Close()
 
             ' This marker line separates the names taken from MP1.txt from the frequencies taken
             ' from FMP1.txt in the exported file.
-            Sdek.WriteLine("-0-0-0-0-")
+            writer.WriteLine("-0-0-0-0-")
 
 
             Do
-                Sdek.WriteLine(reader2.ReadLine)
+                writer.WriteLine(reader2.ReadLine)
             Loop Until reader2.EndOfStream = True
             reader2.Close()
-            Sdek.Close()
+            writer.Close()
 
             SaveFileDialog1.Filter = "baze Files (*.baze*)|*.baze"
             SaveFileDialog1.InitialDirectory = ""
@@ -317,10 +317,9 @@ Partial Public Class Form1
         Try
             ListBox2.Items.Clear()
             PictureBox9.Image = My.Resources.Resources.Del_Pr
-            Dim selind As ListView.SelectedIndexCollection = ListView1.SelectedIndices
             ' The ListView2 row at the ListView1 selection is removed; with nothing selected
             ' Item(0) throws and the catch leaves the set as it was.
-            ListView2.Items.RemoveAt(selind.Item(0))
+            ListView2.Items.RemoveAt(ListView1.SelectedIndices.Item(0))
             read_list()
         Catch ex As Exception
 
@@ -357,13 +356,11 @@ Partial Public Class Form1
 
     Private Sub ComboBox2_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectionChangeCommitted
         Dim a As Integer
-        Dim o As Object
         Try
             For a = 0 To ListView2.Items.Count - 1
-                o = ComboBox2.SelectedItem
                 ' The chosen ComboBox2 value is written into column 4 of every row, so it applies
                 ' to the whole set.
-                ListView2.Items(a).SubItems.Item(4).Text = o.ToString
+                ListView2.Items(a).SubItems.Item(4).Text = ComboBox2.SelectedItem.ToString
 
             Next
             read_list()
@@ -383,7 +380,7 @@ Partial Public Class Form1
 
     Private Sub ListView1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.SelectedIndexChanged
         Dim reader1, reader2 As System.IO.StreamReader
-        Dim NameFR, NameD, freq, typebaz As String
+        Dim NameFR, NameD, freq, freqFile As String
         Try
             NameD = ListView2.Items(ListView1.SelectedIndices(0)).SubItems(0).Text
 
@@ -391,17 +388,17 @@ Partial Public Class Form1
             Select Case NameD
                 ' Column 0 holds the ComboBox1 position the program was added from, and it selects
                 ' the file prefix.
-                Case CType(0, String) : NameFR = "NI"
-                Case CType(1, String) : NameFR = "I"
-                Case CType(2, String) : NameFR = "GH"
-                Case CType(3, String) : NameFR = "EL"
-                Case CType(4, String) : NameFR = "MP"
+                Case "0" : NameFR = "NI"
+                Case "1" : NameFR = "I"
+                Case "2" : NameFR = "GH"
+                Case "3" : NameFR = "EL"
+                Case "4" : NameFR = "MP"
 
             End Select
 
             ' Group indexes start at zero but the files are numbered from one; "+" adds
             ' numerically here, so section 2 with group "2" opens "GH3.txt".
-            NameFR = NameFR & CType(ListView2.Items(ListView1.SelectedIndices(0)).SubItems(1).Text + 1, String) & ".txt"
+            NameFR = NameFR & (ListView2.Items(ListView1.SelectedIndices(0)).SubItems(1).Text + 1) & ".txt"
 
             reader1 = New StreamReader(baza & NameFR)
 
@@ -415,8 +412,8 @@ Partial Public Class Form1
             ListBox2.Items.Add(ListBox1.Items(ListView2.Items(ListView1.SelectedIndices(0)).SubItems(2).Text))
 
             ' The frequency file has the same name with an "F" in front, e.g. "FGH3.txt".
-            typebaz = "F" & NameFR
-            reader2 = New StreamReader(baza & typebaz)
+            freqFile = "F" & NameFR
+            reader2 = New StreamReader(baza & freqFile)
 
             ListBox3.Items.Clear()
             Do
