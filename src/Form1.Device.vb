@@ -37,11 +37,10 @@ Partial Public Class Form1
             Dim kol_dob As Integer = (64 - (kol_bite_f Mod 64))
             kol_dob = kol_dob Mod 64
             If kol_dob > 0 Then
-                Dim ozu(( _
-                        kol_dob - 1)) As Byte
+                Dim padding(kol_dob - 1) As Byte
                 ' The zeros are appended to the file on disk, so the file is re-read below for the
                 ' padded data and length.
-                My.Computer.FileSystem.WriteAllBytes("data/saving_file", ozu, True)
+                My.Computer.FileSystem.WriteAllBytes("data/saving_file", padding, True)
             End If
             data = My.Computer.FileSystem.ReadAllBytes("data/saving_file")
             kol_bite_f = data.Length
@@ -245,7 +244,7 @@ Partial Public Class Form1
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub Listview4_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView4.MouseDown
+    Private Sub ListView4_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView4.MouseDown
         Try
             'Тащим программу из списока доступных программ
             ListView4.DoDragDrop(ListView4.SelectedIndices(0).ToString, DragDropEffects.Copy Or DragDropEffects.Move)
@@ -274,7 +273,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub button1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Button1.DragDrop
+    Private Sub Button1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Button1.DragDrop
         Try
             ' The index text becomes a ListView4 row again. That row's text must name a file in
             ' profile/ without the .pbt extension.
@@ -291,7 +290,7 @@ Partial Public Class Form1
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub button3_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Button3.DragDrop
+    Private Sub Button3_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Button3.DragDrop
         Try
             Button3.Text = ListView4.Items(CInt(e.Data.GetData(DataFormats.Text).ToString)).Text
             My.Computer.FileSystem.CopyFile("profile/" + Button3.Text + ".pbt", "data/k2", True)
@@ -302,7 +301,7 @@ Partial Public Class Form1
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub button4_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Button4.DragDrop
+    Private Sub Button4_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Button4.DragDrop
         Try
             Button4.Text = ListView4.Items(CInt(e.Data.GetData(DataFormats.Text).ToString)).Text
             My.Computer.FileSystem.CopyFile("profile/" + Button4.Text + ".pbt", "data/k3", True)
@@ -350,8 +349,8 @@ Partial Public Class Form1
                 ' InStr returns 0 when there is no comma, which makes this negative.
                 If (sim - obrab1) < 0 Then
                     ' The stored number is 1-based.
-                    ComboBox2.SelectedIndex = CDbl(str) - 1
-                    GoTo Nast
+                    ComboBox2.SelectedIndex = str - 1
+                    GoTo NextLine
                 End If
                 obrab = Mid(str, obrab1, (sim - obrab1))
                 obrab1 = sim + 1
@@ -365,7 +364,7 @@ Partial Public Class Form1
                 ListView2.Items.Item(nom).SubItems.Add(obrab)
 ' nom also advances on the number line, so that line must come last. Any row after it would index
 ' past the end of ListView2.
-Nast:           nom = nom + 1
+NextLine:       nom = nom + 1
             Loop Until f.EndOfStream
             f.Close()
             'Берем значение прыгунков из программы
@@ -387,8 +386,7 @@ Nast:           nom = nom + 1
             End If
             ' TimeCompl is shown as hours and minutes, with seconds fixed at 00: 51 gives
             ' "00:51:00", and 130 gives "02:10:00".
-            Dim RecordLand As Object = Int(TimeCompl / 60).ToString("00") + ":" + (TimeCompl - Int(TimeCompl / 60) * 60).ToString("00") + ":" + "00"
-            TimeComplex.Text = RecordLand
+            TimeComplex.Text = Int(TimeCompl / 60).ToString("00") + ":" + (TimeCompl - Int(TimeCompl / 60) * 60).ToString("00") + ":" + "00"
 
         Catch ex As Exception
             If f IsNot Nothing Then f.Close()
@@ -413,22 +411,22 @@ Nast:           nom = nom + 1
     Public Sub read_file()
         Dim data As Byte() = My.Computer.FileSystem.ReadAllBytes("data/reading_file")
         Dim count As Integer = 0
-        Dim kom1 As Byte
-        Dim kom2 As Byte
-        Dim kom3 As Byte
-        Dim kol_kom As Byte
+        Dim duration1 As Byte
+        Dim spare1 As Byte
+        Dim spare2 As Byte
+        Dim records1 As Byte
         ' Set 1 header: the first byte both drives the block skip and gives the number of records
         ' written to data/k1. The third byte, the duration, becomes the last line of data/k1.
-        kol_kom = data(count)
+        records1 = data(count)
         count = count + 1
-        kom2 = data(count)
+        spare1 = data(count)
         count = count + 1
-        kom1 = data(count)
+        duration1 = data(count)
 
-        ' Each of the kol_kom blocks is one length byte plus four bytes per parameter. The blocks
-        ' are stepped over, not kept. Example: kol_kom = 2 with lengths 1 and 2 puts the lengths
+        ' Each of the records1 blocks is one length byte plus four bytes per parameter. The blocks
+        ' are stepped over, not kept. Example: records1 = 2 with lengths 1 and 2 puts the lengths
         ' at 3 and 8, and the next header starts at 17.
-        For I As Integer = 0 To kol_kom - 1
+        For I As Integer = 0 To records1 - 1
             count = count + 1
             Dim kol_par As Byte
             kol_par = data(count)
@@ -437,17 +435,17 @@ Nast:           nom = nom + 1
             Next
         Next
         count = count + 1
-        Dim kom21 As Byte
-        Dim kom22 As Byte
+        Dim records2 As Byte
+        Dim duration2 As Byte
         ' Set 2 header: the first byte both drives the block skip and gives the number of records
         ' written to data/k2. The third byte, the duration, becomes the last line of data/k2.
-        kom21 = data(count)
+        records2 = data(count)
         count = count + 1
-        kom3 = data(count)
+        spare2 = data(count)
         count = count + 1
-        kom22 = data(count)
+        duration2 = data(count)
 
-        For I As Integer = 0 To kom21 - 1
+        For I As Integer = 0 To records2 - 1
             count = count + 1
             Dim kol_par As Byte
             kol_par = data(count)
@@ -458,17 +456,17 @@ Nast:           nom = nom + 1
         count = count + 1
 
         Dim kol_par1 As Byte
-        Dim kom31 As Byte
-        Dim kom32 As Byte
-        Dim kom33 As Byte
+        Dim records3 As Byte
+        Dim duration3 As Byte
+        Dim spare3 As Byte
         ' Set 3 header: the first byte drives the skip and gives the record count for data/k3. The
         ' third byte becomes the last line of data/k3.
-        kom31 = data(count)
+        records3 = data(count)
         count = count + 1
-        kom33 = data(count)
+        spare3 = data(count)
         count = count + 1
-        kom32 = data(count)
-        For I As Integer = 0 To kom31 - 1
+        duration3 = data(count)
+        For I As Integer = 0 To records3 - 1
             count = count + 1
             kol_par1 = data(count)
             For II As Integer = 0 To kol_par1 - 1
@@ -480,17 +478,13 @@ Nast:           nom = nom + 1
         count = count + 1
         '*********************************************************************
         Dim SW As StreamWriter
-        Dim File As String
         Dim Source As String
-        Dim Nast As String
-        File = "data/k1"
         ' Encoding.Unicode writes UTF-16 with a byte order mark, and the slot buttons'
         ' StreamReader detects the encoding from that mark.
-        SW = New StreamWriter(File, False, System.Text.Encoding.Unicode)
-        Source = Nothing
+        SW = New StreamWriter("data/k1", False, System.Text.Encoding.Unicode)
         ' Each record is three bytes written as decimal text; bytes 5, 120, 3 give the line
         ' "5,120,3".
-        For I As Integer = 0 To kol_kom - 1
+        For I As Integer = 0 To records1 - 1
             Source = ""
             Source = Source + data(count).ToString
             count = count + 1
@@ -500,17 +494,14 @@ Nast:           nom = nom + 1
             Source = Source + ","
             Source = Source + data(count).ToString
             count = count + 1
-            Nast = Source 'Передаем строку в поток
-            SW.WriteLine(Nast) 'Собственно записываем ее
+            SW.WriteLine(Source) 'Собственно записываем ее
         Next
         ' The slot buttons turn this comma-free line into ComboBox2.SelectedIndex (value minus 1),
         ' so it must be at least 1.
-        Nast = kom1.ToString
-        SW.WriteLine(Nast) 'Собственно записываем ее
+        SW.WriteLine(duration1.ToString) 'Собственно записываем ее
         SW.Close()
-        File = "data/k2"
-        SW = New StreamWriter(File, False, System.Text.Encoding.Unicode)
-        For I As Integer = 0 To kom21 - 1
+        SW = New StreamWriter("data/k2", False, System.Text.Encoding.Unicode)
+        For I As Integer = 0 To records2 - 1
             Source = ""
             Source = Source + data(count).ToString
             count = count + 1
@@ -520,15 +511,12 @@ Nast:           nom = nom + 1
             Source = Source + ","
             Source = Source + data(count).ToString
             count = count + 1
-            Nast = Source 'Передаем строку в поток
-            SW.WriteLine(Nast) 'Собственно записываем ее
+            SW.WriteLine(Source) 'Собственно записываем ее
         Next
-        Nast = kom22.ToString
-        SW.WriteLine(Nast) 'Собственно записываем ее
+        SW.WriteLine(duration2.ToString) 'Собственно записываем ее
         SW.Close()
-        File = "data/k3"
-        SW = New StreamWriter(File, False, System.Text.Encoding.Unicode)
-        For I As Integer = 0 To kom31 - 1
+        SW = New StreamWriter("data/k3", False, System.Text.Encoding.Unicode)
+        For I As Integer = 0 To records3 - 1
             Source = ""
             Source = Source + data(count).ToString
             count = count + 1
@@ -538,11 +526,9 @@ Nast:           nom = nom + 1
             Source = Source + ","
             Source = Source + data(count).ToString
             count = count + 1
-            Nast = Source 'Передаем строку в поток
-            SW.WriteLine(Nast) 'Собственно записываем ее
+            SW.WriteLine(Source) 'Собственно записываем ее
         Next
-        Nast = kom32.ToString
-        SW.WriteLine(Nast) 'Собственно записываем ее
+        SW.WriteLine(duration3.ToString) 'Собственно записываем ее
         SW.Close()
     End Sub
     ''' <summary>
@@ -577,8 +563,8 @@ Nast:           nom = nom + 1
                 obrab1 = 1
                 sim = InStr(obrab1, str, ",")
                 If (sim - obrab1) < 0 Then
-                    ComboBox2.SelectedIndex = CDbl(str) - 1
-                    GoTo Nast
+                    ComboBox2.SelectedIndex = str - 1
+                    GoTo NextLine
                 End If
                 obrab = Mid(str, obrab1, (sim - obrab1))
                 obrab1 = sim + 1
@@ -589,7 +575,7 @@ Nast:           nom = nom + 1
                 ListView2.Items.Item(nom).SubItems.Add(obrab)
                 obrab = Mid(str, obrab1, str_po)
                 ListView2.Items.Item(nom).SubItems.Add(obrab)
-Nast:           nom = nom + 1
+NextLine:       nom = nom + 1
             Loop Until f.EndOfStream
             f.Close()
             'Берем значение прыгунков из программы
@@ -605,8 +591,7 @@ Nast:           nom = nom + 1
             If ListView2.Items.Count > 0 Then
                 TimeCompl = TimeCompl + ((ListView2.Items.Count - 1) * 3)
             End If
-            Dim RecordLand As Object = Int(TimeCompl / 60).ToString("00") + ":" + (TimeCompl - Int(TimeCompl / 60) * 60).ToString("00") + ":" + "00"
-            TimeComplex.Text = RecordLand
+            TimeComplex.Text = Int(TimeCompl / 60).ToString("00") + ":" + (TimeCompl - Int(TimeCompl / 60) * 60).ToString("00") + ":" + "00"
 
         Catch ex As Exception
             If f IsNot Nothing Then f.Close()
@@ -641,8 +626,8 @@ Nast:           nom = nom + 1
                 obrab1 = 1
                 sim = InStr(obrab1, str, ",")
                 If (sim - obrab1) < 0 Then
-                    ComboBox2.SelectedIndex = CDbl(str) - 1
-                    GoTo Nast
+                    ComboBox2.SelectedIndex = str - 1
+                    GoTo NextLine
                 End If
                 obrab = Mid(str, obrab1, (sim - obrab1))
                 obrab1 = sim + 1
@@ -653,7 +638,7 @@ Nast:           nom = nom + 1
                 ListView2.Items.Item(nom).SubItems.Add(obrab)
                 obrab = Mid(str, obrab1, str_po)
                 ListView2.Items.Item(nom).SubItems.Add(obrab)
-Nast:           nom = nom + 1
+NextLine:       nom = nom + 1
             Loop Until f.EndOfStream
             f.Close()
             'Берем значение прыгунков из программы
@@ -669,8 +654,7 @@ Nast:           nom = nom + 1
             If ListView2.Items.Count > 0 Then
                 TimeCompl = TimeCompl + ((ListView2.Items.Count - 1) * 3)
             End If
-            Dim RecordLand As Object = Int(TimeCompl / 60).ToString("00") + ":" + (TimeCompl - Int(TimeCompl / 60) * 60).ToString("00") + ":" + "00"
-            TimeComplex.Text = RecordLand
+            TimeComplex.Text = Int(TimeCompl / 60).ToString("00") + ":" + (TimeCompl - Int(TimeCompl / 60) * 60).ToString("00") + ":" + "00"
 
 
         Catch ex As Exception
@@ -706,8 +690,8 @@ Nast:           nom = nom + 1
                 obrab1 = 1
                 sim = InStr(obrab1, str, ",")
                 If (sim - obrab1) < 0 Then
-                    ComboBox2.SelectedIndex = CDbl(str) - 1
-                    GoTo Nast
+                    ComboBox2.SelectedIndex = str - 1
+                    GoTo NextLine
                 End If
                 obrab = Mid(str, obrab1, (sim - obrab1))
                 obrab1 = sim + 1
@@ -718,7 +702,7 @@ Nast:           nom = nom + 1
                 ListView2.Items.Item(nom).SubItems.Add(obrab)
                 obrab = Mid(str, obrab1, str_po)
                 ListView2.Items.Item(nom).SubItems.Add(obrab)
-Nast:           nom = nom + 1
+NextLine:       nom = nom + 1
             Loop Until f.EndOfStream
             f.Close()
             'Берем значение прыгунков из программы
@@ -734,8 +718,7 @@ Nast:           nom = nom + 1
             If ListView2.Items.Count > 0 Then
                 TimeCompl = TimeCompl + ((ListView2.Items.Count - 1) * 3)
             End If
-            Dim RecordLand As Object = Int(TimeCompl / 60).ToString("00") + ":" + (TimeCompl - Int(TimeCompl / 60) * 60).ToString("00") + ":" + "00"
-            TimeComplex.Text = RecordLand
+            TimeComplex.Text = Int(TimeCompl / 60).ToString("00") + ":" + (TimeCompl - Int(TimeCompl / 60) * 60).ToString("00") + ":" + "00"
 
         Catch ex As Exception
             If f IsNot Nothing Then f.Close()
