@@ -9,13 +9,13 @@ Partial Public Class Form1
         'Сохраняется 31 бит
         ListBox5.Items.Clear() 'Берем все данные в listbox5, а потом сохраняем байтами
         ' Counter from 1 to 3 selecting data/k1, data/k2 and data/k3.
-        Dim bool As Integer = 1
+        Dim slot As Integer = 1
         Dim namefile As String = Nothing 'имя файла программы
 
         Do
             ' Relative paths resolve against the current working directory, not the application
             ' folder.
-            Dim sr As New StreamReader("data/k" + bool.ToString) 'Сохраняем три комплекса
+            Dim sr As New StreamReader("data/k" + slot.ToString) 'Сохраняем три комплекса
             Dim k As Integer = 0
             Dim kol_com As Integer
             Dim codekom As String, m As String
@@ -90,15 +90,15 @@ Partial Public Class Form1
                 ' program file.
                 Dim m1 As Object = ListBox6.Items(mm) 'находим программу
 
-                Dim razar As Integer = UBound(Split(m1, ";")) + 1 'количество частот
-                ListBox5.Items.Add(razar.ToString)
+                Dim freqCount As Integer = UBound(Split(m1, ";")) + 1 'количество частот
+                ListBox5.Items.Add(freqCount.ToString)
 
                 '****************************************************************************************************************************************
-                Dim k1() As String = Split(m1, ";") 'частоты программы
+                Dim freqs() As String = Split(m1, ";") 'частоты программы
 
-                For j As Integer = 0 To k1.Count - 1
+                For j As Integer = 0 To freqs.Count - 1
 
-                    Dim sum As Object = System.Math.Round(k1(j) * 85899.34592)
+                    Dim sum As Object = System.Math.Round(freqs(j) * 85899.34592)
                     Dim sum1 As Object = System.Math.Floor(sum / 16777216)
                     Dim sum2 As Object = System.Math.Floor((sum - sum1 * 16777216) / 65536)
                     Dim sum3 As Object = System.Math.Floor((sum - sum1 * 16777216 - sum2 * 65536) / 256)
@@ -110,16 +110,16 @@ Partial Public Class Form1
 
                 Next
             Next
-            bool += 1
-        Loop Until bool > 3 ' записываем три комплекса
+            slot += 1
+        Loop Until slot > 3 ' записываем три комплекса
         'Программы сохранены
         '///////////////////////////////////////////////////////////////////
         'сохраняем оставшиеся 31 бита
         ListView5.Items.Clear()
         ' Second pass: the three fields of every line in each k file are appended as three
         ' separate bytes after the frequency section.
-        For bool1 As Integer = 1 To 3 '3 файла
-            Dim sr As New StreamReader("data/k" + bool1.ToString) 'по количеству комплексов
+        For slot1 As Integer = 1 To 3 '3 файла
+            Dim sr As New StreamReader("data/k" + slot1.ToString) 'по количеству комплексов
             Do
                 Dim codestring As String = sr.ReadLine 'читаем строку
                 Dim LString As Integer = codestring.Length 'длина строки
@@ -146,16 +146,16 @@ Partial Public Class Form1
             sr.Close()
             ' The array is sized on every pass because ListBox5 keeps growing; it is never cleared
             ' inside this loop.
-            Dim munk(ListBox5.Items.Count - 1) As Byte
+            Dim recording(ListBox5.Items.Count - 1) As Byte
             For i As Integer = 0 To ListBox5.Items.Count - 1
                 ' Every collected item becomes one byte, so each count, code and position must be
                 ' a whole number from 0 to 255. Anything else throws, and the file is not written.
-                munk(i) = ListBox5.Items(i)
+                recording(i) = ListBox5.Items(i)
             Next
             ' This runs inside the loop over the three files, and each pass overwrites the file
             ' with everything collected so far. The file left after the third pass holds the
             ' frequency section plus the index fields of all three complexes.
-            My.Computer.FileSystem.WriteAllBytes("data/saving_file", munk, False) 'Все комплексы
+            My.Computer.FileSystem.WriteAllBytes("data/saving_file", recording, False) 'Все комплексы
         Next
     End Sub
     Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox3.SelectedIndexChanged
@@ -174,7 +174,7 @@ Partial Public Class Form1
         TabPage4.ImageIndex = 7 + language * 8
 
         '*************************************************************
-        Dim hh As Object = Nothing
+        Dim helpPage As String = Nothing
         Select Case language
             Case 0
                 baza = "rubase/"
@@ -221,7 +221,7 @@ Partial Public Class Form1
                 'Все кнопки
                 Label23.Text = "Руководство пользователя"
                 Label24.Text = "Техническая поддержка"
-                hh = Application.StartupPath + "/help/help-ru.htm"
+                helpPage = Application.StartupPath + "/help/help-ru.htm"
                 ToolTip1.SetToolTip(PictureBox1, "Создать новый комплекс")
                 ToolTip1.SetToolTip(PictureBox2, "Сохранить комплекс")
                 ToolTip1.SetToolTip(PictureBox7, "Переместить выбранную программу вверх")
@@ -301,7 +301,7 @@ Partial Public Class Form1
                 'Все кнопки
                 Label23.Text = "User guide"
                 Label24.Text = "Technical support"
-                hh = Application.StartupPath + "/help/help-en.htm"
+                helpPage = Application.StartupPath + "/help/help-en.htm"
                 ToolTip1.SetToolTip(PictureBox1, "Create new complex")
                 ToolTip1.SetToolTip(PictureBox2, "Save complex")
                 ToolTip1.SetToolTip(PictureBox7, "Move selected up")
@@ -380,7 +380,7 @@ Partial Public Class Form1
                 'Все кнопки
                 Label23.Text = "Οδηγιες χρησης"
                 Label24.Text = "Τεχνική υποστήριξη"
-                hh = Application.StartupPath + "/help/help-gr.htm"
+                helpPage = Application.StartupPath + "/help/help-gr.htm"
                 ToolTip1.SetToolTip(PictureBox1, "Δημιουργία νέος ενότητας")
                 ToolTip1.SetToolTip(PictureBox2, "Αποθήκευση ενότητας")
                 ToolTip1.SetToolTip(PictureBox7, "Μετακίνηση επιλεγμένου προγράμματος προς τα επάνω")
@@ -422,8 +422,8 @@ Partial Public Class Form1
         ListView1.Items.Clear()
         TextBox1.Clear()
         ListBox2.Items.Clear()
-        ' hh stays Nothing if language is outside 0-2.
-        WebBrowser1.Navigate(hh)
+        ' helpPage stays Nothing if language is outside 0-2.
+        WebBrowser1.Navigate(helpPage)
     End Sub
     Private Sub ContextMenuStrip1_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ContextMenuStrip1.MouseClick
         Try
