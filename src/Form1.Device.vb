@@ -1,7 +1,7 @@
 Option Compare Text
 Imports System.Text
 Imports System.IO
-Imports HIDLibrary
+Imports HidLibrary
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 

@@ -1,4 +1,4 @@
-Imports HIDLibrary
+Imports HidLibrary
 Imports System.Text
 Imports Microsoft.VisualBasic
 Imports System.IO
