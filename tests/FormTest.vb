@@ -140,6 +140,9 @@ Public MustInherit Class FormTest
     ''' <summary>Answers the file dialog that act opens with path, as a user types it and confirms.</summary>
     Protected Sub PickFile(ByVal dialog As String, ByVal path As String, ByVal act As Action)
         Dim d As FileDialog = Ctl(dialog)
+        ' Mono's dialog opens in the folder that its own settings (~/.mono) remember, and where that
+        ' folder is gone it stops on a message box of its own: it remembers this folder instead.
+        GetType(Form).Assembly.GetType("System.Windows.Forms.MWFConfig").GetMethod("SetValue").Invoke(Nothing, {"FileDialog", "LastFolder", Dir})
         Dim t As Timer = OnDialog(Sub(f)
                                       Hidden(d, "fileNameComboBox", GetType(FileDialog)).Text = path
                                       Hidden(d, "openSaveButton", GetType(FileDialog)).PerformClick()
